@@ -4,6 +4,10 @@
 Public Class MaskedTextbox
     Inherits MicroFour.StrataFrame.UI.Windows.Forms.MaskedTextbox
 
+    Sub New()
+        InitializeComponent()
+    End Sub
+
     Private Sub InitializeComponent()
         Me.SuspendLayout()
         '
