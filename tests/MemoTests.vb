@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports System.Reflection
 Imports MicroFour.StrataFrame.Business
 Imports MicroFour.StrataFrame.UI.Windows.Forms
