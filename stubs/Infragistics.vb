@@ -150,8 +150,13 @@ Namespace Infragistics.Win.UltraWinGrid
             MyBase.OnControlAdded(e)
         End Sub
 
+        ''' <summary>
+        ''' A removed cell editor hands the focus back to the grid, so that Mono does not pass it to
+        ''' the next control of the container on the way.
+        ''' </summary>
         Protected Overrides Sub OnControlRemoved(ByVal e As ControlEventArgs)
             FocusMovingInside = e.Control.Focused OrElse ContainsFocus
+            If e.Control.Focused Then Focus()
             MyBase.OnControlRemoved(e)
         End Sub
 
@@ -159,6 +164,22 @@ Namespace Infragistics.Win.UltraWinGrid
             FocusMovingInside = False
             MyBase.OnEnter(e)
         End Sub
+
+        ''' <summary>
+        ''' Mono's DataGridView fails when a row typed into its new-row line is committed while bound,
+        ''' so entering that line adds the row to the bound data at once, as Bands(0).AddNew() does.
+        ''' </summary>
+        Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
+            If DataSource Is Nothing Then MyBase.OnUserAddedRow(e) Else DisplayLayout.Bands(0).AddNew()
+        End Sub
+
+        ''' <summary>
+        ''' Mono starts a cell edit on a letter key with Ctrl held, which Windows does not; such a key
+        ''' reaches the grid's KeyDown instead.
+        ''' </summary>
+        Public Overrides Function BeginEdit(ByVal selectAll As Boolean) As Boolean
+            Return Not ModifierKeys.HasFlag(Keys.Control) AndAlso MyBase.BeginEdit(selectAll)
+        End Function
 
         Friend ReadOnly Property Data As CurrencyManager
             Get
