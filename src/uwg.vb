@@ -25,7 +25,7 @@ Public Partial Class uwg
         If e.Control Then
             Select Case True
                 Case e.KeyCode = Keys.Delete
-                    Me.currentActiveRow.Delete()
+                    If Me.currentActiveRow IsNot Nothing Then Me.currentActiveRow.Delete()
                 Case Else
                     MyBase.OnKeyDown(e)
             End Select
@@ -40,7 +40,7 @@ Public Partial Class uwg
     ''' </summary>
     Protected Overrides Sub OnEnter(ByVal e As System.EventArgs)
 
-        If Me.ActiveRow Is Nothing Then
+        If Me.ActiveRow Is Nothing AndAlso Me.Rows.Count = 0 Then
             Me.DisplayLayout.Bands(0).AddNew()
         End If
         Me.PerformAction(Infragistics.Win.UltraWinGrid.UltraGridAction.CommitRowChanges)

@@ -114,6 +114,29 @@ Namespace Infragistics.Win.UltraWinGrid
         Public ReadOnly Property Bands As UltraGridBand()
     End Class
 
+    ''' <summary>
+    ''' The grid's rows; Count leaves out the add-row template.
+    ''' </summary>
+    Public Class RowsCollection
+        Private ReadOnly _grid As DataGridView
+
+        Friend Sub New(ByVal grid As DataGridView)
+            _grid = grid
+        End Sub
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return _grid.Rows.Count + If(_grid.NewRowIndex < 0, 0, -1)
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal index As Integer) As DataGridViewRow
+            Get
+                Return _grid.Rows(index)
+            End Get
+        End Property
+    End Class
+
     Public Class UltraGridRow
         Private ReadOnly _row As DataGridViewRow
 
@@ -137,6 +160,7 @@ Namespace Infragistics.Win.UltraWinGrid
         End Sub
 
         Public ReadOnly Property DisplayLayout As UltraGridLayout
+        Public Shadows ReadOnly Property Rows As New RowsCollection(Me)
 
         ''' <summary>
         ''' Set while the focus moves between the grid and its own cell editor. Under Mono that move

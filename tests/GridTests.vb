@@ -71,16 +71,22 @@ Public Class GridTests
         Assert.Empty(seen)
         Raise(grid, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.C))
         Assert.Equal(Keys.Control Or Keys.C, Assert.Single(seen))
+        grid.CurrentCell = Nothing
+        Raise(grid, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Delete))
+        Assert.Equal(1, data.Rows.Count)
     End Sub
 
     <Fact>
-    Public Sub J10_EnteringAnEmptyGridAddsOneRow()
+    Public Sub J10_EnteringAddsOneRowToAnEmptyGridOnly()
         Dim data = Table()
         Dim grid As New uwg With {.DataSource = data}, other As New TextBox
         Shown(other, grid)
         Enter(other, grid)
         Assert.Equal(1, data.Rows.Count)
         Assert.Equal(0, grid.CurrentCell.RowIndex)
+        grid.CurrentCell = Nothing
+        Enter(other, grid)
+        Assert.Equal(1, data.Rows.Count)
     End Sub
 
     <Fact>
