@@ -234,7 +234,7 @@ Namespace Infragistics.Win.UltraWinGrid
                     EndEdit()
                     If DataSource IsNot Nothing Then Data.EndCurrentEdit()
                 Case UltraGridAction.FirstRowFirstCell
-                    If Rows.Count > 0 AndAlso Not Rows(0).IsNewRow AndAlso ColumnCount > 0 Then
+                    If Rows.Count > 0 AndAlso ColumnCount > 0 Then
                         CurrentCell = Rows(0).Cells(0)
                     End If
             End Select
