@@ -1,7 +1,7 @@
 Public Class EditorTests
 
     <Fact>
-    Public Sub J6_MaskedTextboxTakesUpToNineDigitsRightAligned()
+    Public Sub MaskedTextboxTakesUpToNineDigitsRightAligned()
         Dim box As New MaskedTextbox
         Shown(box)
         Assert.Equal("999,999,999", box.Mask)
@@ -12,7 +12,7 @@ Public Class EditorTests
     End Sub
 
     <Fact>
-    Public Sub J7_DecimalEditorShowsTwoDecimalsRightAlignedAndRefusesLetters()
+    Public Sub DecimalEditorShowsTwoDecimalsRightAlignedAndRefusesLetters()
         Dim other As New TextBox, edit As New dxTextEditC
         Shown(other, edit)
         Assert.Equal(HorizontalAlignment.Right, edit.TextAlign)
@@ -26,7 +26,7 @@ Public Class EditorTests
     End Sub
 
     <Fact>
-    Public Sub J7_DecimalEditorSelectsAllOncePerVisit()
+    Public Sub DecimalEditorSelectsAllOncePerVisit()
         Dim other As New TextBox, edit As New dxTextEditC With {.Text = "12.00"}
         Shown(other, edit)
         edit.Focus()
@@ -46,7 +46,7 @@ Public Class EditorTests
     End Sub
 
     <Fact>
-    Public Sub J8_IntegerEditorShowsNoDecimalsAndSelectsAllOnEveryFocus()
+    Public Sub IntegerEditorShowsNoDecimalsAndSelectsAllOnEveryFocus()
         Dim other As New TextBox, edit As New dxTextEditInt
         Shown(other, edit)
         edit.Focus()

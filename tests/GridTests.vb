@@ -20,7 +20,7 @@ Public Class GridTests
     End Sub
 
     <Fact>
-    Public Sub J9_CtrlEMovesFocusToTheNextControlAndStillReachesTheGrid()
+    Public Sub CtrlEMovesFocusToTheNextControlAndStillReachesTheGrid()
         Dim grid As New uWingrid With {.DataSource = Table("a")}, other As New TextBox
         Shown(grid, other)
         Dim seen As New List(Of Keys)
@@ -32,7 +32,7 @@ Public Class GridTests
     End Sub
 
     <Fact>
-    Public Sub J9_EnteringCommitsThePendingEditAndMovesToTheFirstCell()
+    Public Sub EnteringCommitsThePendingEditAndMovesToTheFirstCell()
         Dim data = Table("a", "b")
         Dim grid As New uWingrid With {.DataSource = data}, other As New TextBox
         Shown(other, grid)
@@ -48,7 +48,7 @@ Public Class GridTests
     End Sub
 
     <Fact>
-    Public Sub J9_EnteringAnEmptyGridAddsNoRow()
+    Public Sub EnteringAnEmptyGridAddsNoRow()
         Dim data = Table()
         Dim grid As New uWingrid With {.DataSource = data}, other As New TextBox
         Shown(other, grid)
@@ -57,7 +57,7 @@ Public Class GridTests
     End Sub
 
     <Fact>
-    Public Sub J10_CtrlDeleteDeletesTheActiveRowWithoutReachingTheGrid()
+    Public Sub CtrlDeleteDeletesTheActiveRowWithoutReachingTheGrid()
         Dim data = Table("a", "b")
         Dim grid As New uwg With {.DataSource = data}
         Shown(grid)
@@ -77,7 +77,7 @@ Public Class GridTests
     End Sub
 
     <Fact>
-    Public Sub J10_EnteringAddsOneRowToAnEmptyGridOnly()
+    Public Sub EnteringAddsOneRowToAnEmptyGridOnly()
         Dim data = Table()
         Dim grid As New uwg With {.DataSource = data}, other As New TextBox
         Shown(other, grid)
@@ -90,7 +90,7 @@ Public Class GridTests
     End Sub
 
     <Fact>
-    Public Sub J10_ContainerConstructorAddsTheGridWithTheTemplateAtTheBottom()
+    Public Sub ContainerConstructorAddsTheGridWithTheTemplateAtTheBottom()
         Using components As New Container
             Dim grid As New uwg(components)
             Assert.Same(grid, components.Components(0))

@@ -12,7 +12,7 @@ Public Class MemoTests
     End Function
 
     <Fact>
-    Public Sub J1_EditingObjectOpensEditableDialogAndAcceptedTextLands()
+    Public Sub EditingObjectOpensEditableDialogAndAcceptedTextLands()
         Dim button = Memo(BusinessEditingState.Editing)
         Dim seenInClick As String = Nothing
         AddHandler button.Click, Sub() seenInClick = button.MemoText
@@ -33,7 +33,7 @@ Public Class MemoTests
     End Sub
 
     <Fact>
-    Public Sub J1_CancelKeepsMemoText()
+    Public Sub CancelKeepsMemoText()
         Dim button = Memo(BusinessEditingState.Adding)
         Answer(Of ZoomForm)(AddressOf button.PerformClick,
             Sub(dialog)
@@ -44,7 +44,7 @@ Public Class MemoTests
     End Sub
 
     <Fact>
-    Public Sub J1_NoBusinessObjectOrIdleOpensReadOnly()
+    Public Sub NoBusinessObjectOrIdleOpensReadOnly()
         For Each button In {Memo(Nothing), Memo(BusinessEditingState.Idle)}
             Answer(Of ZoomForm)(AddressOf button.PerformClick,
                 Sub(dialog)
@@ -58,7 +58,7 @@ Public Class MemoTests
     End Sub
 
     <Fact>
-    Public Sub J2_RtfContentOpensRtfDialogAndAcceptedRtfLands()
+    Public Sub RtfContentOpensRtfDialogAndAcceptedRtfLands()
         Dim button = Memo(BusinessEditingState.Editing)
         button.MemoText = ""
         button.ContentType = MemoButtonContentType.RTF
@@ -73,7 +73,7 @@ Public Class MemoTests
     End Sub
 
     <Fact>
-    Public Sub J3_RealChangesRaisePropertyChangedAndSwapTheIcon()
+    Public Sub RealChangesRaisePropertyChangedAndSwapTheIcon()
         Dim button As New MemoButton
         Dim names As New List(Of String)
         AddHandler button.PropertyChanged, Sub(sender, e) names.Add(e.PropertyName)
@@ -92,7 +92,7 @@ Public Class MemoTests
     End Sub
 
     <Fact>
-    Public Sub J4_ZoomFormShowsItsArgumentsMonoSpacedWithNothingSelected()
+    Public Sub ZoomFormShowsItsArgumentsMonoSpacedWithNothingSelected()
         Using dialog As New ZoomForm("some text", "Title", "Detail", "Description", True, True)
             dialog.Show()
             Dim box = Part(Of Textbox)(dialog, "txtText")
@@ -109,7 +109,7 @@ Public Class MemoTests
     End Sub
 
     <Fact>
-    Public Sub J4_ZoomEditTextReturnsTheEditOnlyOnOkAndViewTextIsReadOnly()
+    Public Sub ZoomEditTextReturnsTheEditOnlyOnOkAndViewTextIsReadOnly()
         For Each button In {"cmdOK", "cmdCancel"}
             Dim result As String = Nothing
             Answer(Of ZoomForm)(Sub() result = Zoom.EditText("old", "T", "D", "E"),
@@ -129,7 +129,7 @@ Public Class MemoTests
     End Sub
 
     <Fact>
-    Public Sub J5_RtfZoomFormShowsItsArgumentsAndAnswersWithItsButtons()
+    Public Sub RtfZoomFormShowsItsArgumentsAndAnswersWithItsButtons()
         Dim rtf As String
         Using box As New RichTextBox With {.Text = "hello"}
             rtf = box.Rtf
@@ -154,7 +154,7 @@ Public Class MemoTests
     End Sub
 
     <Fact>
-    Public Sub Resources_LoadTheImageListsAndTheIcon()
+    Public Sub ResourcesLoadTheImageListsAndTheIcon()
         Using button As New MemoButton, dialog As New ZoomForm("", "", "", "")
             Assert.Equal(2, button.ImageList.Images.Count)
             Assert.Equal(2, Part(Of Button)(dialog, "cmdOK").ImageList.Images.Count)

@@ -1,7 +1,7 @@
 Public Class StringExtensionsTests
 
     <Fact>
-    Public Sub J11_SplitsOnLineFeedOnly()
+    Public Sub SplitsOnLineFeedOnly()
         Assert.Equal({"a", "b"}, ConvertToList("a" & vbLf & "b"))
         Assert.Equal({"a" & vbCr, "b"}, ConvertToList("a" & vbCrLf & "b"))
         Assert.Equal({""}, ConvertToList(""))
