@@ -108,7 +108,7 @@ Public Class MemoButton
                 If inEditMode Then
                     result = EditRtf(MemoText, Title, DetailsText)
                 Else
-                    ViewRft(MemoText, Title, DetailsText)
+                    ViewRtf(MemoText, Title, DetailsText)
                 End If
         End Select
         ' A cancelled dialog hands back the old text, which the setter ignores as no change.
@@ -128,7 +128,7 @@ Public Class MemoButton
     End Function
 
 
-    Private Sub ViewRft(ByVal text As String, ByVal title As String, ByVal details As String)
+    Private Sub ViewRtf(ByVal text As String, ByVal title As String, ByVal details As String)
             Using rtfZoomWin As New RtfZoomForm(text, title, details)
                 rtfZoomWin.ShowDialog()
         End Using
