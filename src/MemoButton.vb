@@ -37,8 +37,7 @@ Public Class MemoButton
             ' VB string comparison treats Nothing and "" as equal, so swapping one for the other
             ' raises no event.
             If _memoText <> oldValue Then
-                Dim e As New PropertyChangedEventArgs("MemoText")
-                OnPropertyChanged(e)
+                OnPropertyChanged(New PropertyChangedEventArgs("MemoText"))
             End If
         End Set
     End Property

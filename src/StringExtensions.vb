@@ -4,7 +4,6 @@ Public Module StringExtensions
     ''' empty entry. Text must not be Nothing.
     ''' </summary>
     Public Function ConvertToList(ByVal text As String) As List(Of String)
-        Dim l As New List(Of String)(text.Split(vbLf.ToCharArray()))
-        Return l
+        Return New List(Of String)(text.Split(vbLf.ToCharArray()))
     End Function
 End Module
