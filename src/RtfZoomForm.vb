@@ -18,7 +18,7 @@ Public Class RtfZoomForm
 
         rtfText.ReadOnly = Not isEditable
         btnCancel.Visible = isEditable
-    End Sub 'New
+    End Sub
 
     ''' <summary>
     ''' Holds the current RTF, edits included. Read it only after ShowDialog returned OK.
