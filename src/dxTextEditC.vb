@@ -34,7 +34,7 @@ Public Class dxTextEditC
     End Sub
 
 
-    Private Sub TextEditC_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Enter
+    Private Sub dxTextEditC_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Enter
         If _shouldselect Then
             SelectAll()
             _shouldselect = False
@@ -48,7 +48,7 @@ Public Class dxTextEditC
         End If
     End Sub
 
-    Private Sub TextEditC_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
+    Private Sub dxTextEditC_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
         _shouldselect = True
     End Sub
 

@@ -30,7 +30,7 @@ Public Class dxTextEditInt
     ''' <summary>
     ''' Selects on every GotFocus; unlike dxTextEditC there is no once-per-visit flag.
     ''' </summary>
-    Private Sub TextEditInt_Gotfocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub dxTextEditInt_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         Me.SelectAll()
     End Sub
 End Class
