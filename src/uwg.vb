@@ -25,7 +25,7 @@ Public Partial Class uwg
         If e.Control Then
             Select Case True
                 Case e.KeyCode = Keys.Delete
-                    If Me.currentActiveRow IsNot Nothing Then Me.currentActiveRow.Delete()
+                    If Me.CurrentActiveRow IsNot Nothing Then Me.CurrentActiveRow.Delete()
                 Case Else
                     MyBase.OnKeyDown(e)
             End Select
